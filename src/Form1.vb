@@ -660,7 +660,7 @@ Public Class Form1
         On Error Resume Next
 
         ' The connection state is taken from the button text. Any text other than "接続中", including
-        ' "切断中" and "接断中", is treated as disconnected.
+        ' "切断中", is treated as disconnected.
         If Button4.Text = "接続中" Then
             If Not SerialPort1.IsOpen Then
                 Label3.Text = "既に切断中" & "　ﾎﾟｰﾄ = " & SerialPort1.IsOpen
@@ -680,7 +680,7 @@ Public Class Form1
                 Button4.Text = "接続中"
                 If Not SerialPort1.IsOpen Then
                     SerialPort1.Close()
-                    Button4.Text = "接断中"
+                    Button4.Text = "切断中"
                     Label3.Text = "接続出来ませんでした。" & "　ﾎﾟｰﾄ = " & SerialPort1.IsOpen
                     Exit Sub
                 End If
@@ -960,7 +960,7 @@ Public Class Form1
 
         If Not SerialPort1.IsOpen Then
             SerialPort1.Close()
-            Button4.Text = "接断中"
+            Button4.Text = "切断中"
             Label3.Text = "ﾎﾟｰﾄ = " & SerialPort1.IsOpen
         End If
 
@@ -1089,7 +1089,7 @@ Public Class Form1
         On Error Resume Next
 
         If Not SerialPort1.IsOpen Then
-            Button4.Text = "接断中"
+            Button4.Text = "切断中"
         Else
             Button4.Text = "接続中"
         End If
