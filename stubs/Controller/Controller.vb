@@ -42,7 +42,7 @@ Module Controller
             Log.WriteLine(command)
             If command Like "M###" Then
                 Direction = 0
-                Target = CInt(command.Substring(1)) Mod 360
+                Target = CInt(command.Substring(1))
                 If Target = Azimuth Then Report()
             ElseIf command = "L" Then
                 Direction = -1
@@ -63,7 +63,6 @@ Module Controller
             SyncLock Gate
                 If Direction <> 0 Then
                     Azimuth = (Azimuth + Direction * StepDegrees + 360) Mod 360
-                    Target = Azimuth
                     Report()
                 ElseIf Target <> Azimuth Then
                     Azimuth += Math.Sign(Target - Azimuth) * Math.Min(StepDegrees, Math.Abs(Target - Azimuth))
