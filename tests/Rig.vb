@@ -6,7 +6,7 @@ Imports System.Threading
 ''' folder, with the controller stand-in that tests/run.sh starts logging what it receives there.
 ''' </summary>
 Module Rig
-    ReadOnly DatFile As String = Path.Combine(Application.StartupPath, "GALTEVIO.DAT")
+    Public ReadOnly DatFile As String = Path.Combine(Application.StartupPath, "GALTEVIO.DAT")
     ReadOnly LogFile As String = Path.Combine(Application.StartupPath, "controller.log")
     Public ReadOnly Defaults As String() = {"COMPORT = 3", "BAUDOT ETC = 9600,N,8,1", "OFFSET = 0", "PICTURE NO = 1",
                                             "PICTURE SIZE = 3", "CONTROL POSITION = 0", "TIMOR = 1"}

@@ -37,11 +37,11 @@ Public Class SettingsTests
     Sub RegisterAndClosingSave()
         Form = Start()
         Form.TimeOnOff.Checked = False
-        File.Delete(Path.Combine(Application.StartupPath, "GALTEVIO.DAT"))
+        File.Delete(DatFile)
         Click(Form.KanTouroku)
         Assert.Equal("0", Saved("TIMOR"))
 
-        File.Delete(Path.Combine(Application.StartupPath, "GALTEVIO.DAT"))
+        File.Delete(DatFile)
         Form.Close()
         Assert.Equal("0", Saved("TIMOR"))
     End Sub
