@@ -19,5 +19,5 @@ rig_start() {
     mono "$RIG/bin/Controller/Controller.exe" "$1/ROTATOR" "$1/controller.log" &
     RIG_PIDS="$RIG_PIDS $!"
     trap 'kill $RIG_PIDS 2>/dev/null' EXIT
-    RIG_ENV=(MONO_IOMAP=all LD_PRELOAD="$RIG/bin/libptyioctl.so" LD_LIBRARY_PATH="$RIG/bin" FONTCONFIG_FILE="$RIG/fonts.conf")
+    RIG_ENV=(MONO_IOMAP=all LANG=ja_JP.UTF-8 TZ=Asia/Tokyo LD_PRELOAD="$RIG/bin/libptyioctl.so" LD_LIBRARY_PATH="$RIG/bin" FONTCONFIG_FILE="$RIG/fonts.conf")
 }

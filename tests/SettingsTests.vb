@@ -85,4 +85,16 @@ Public Class SettingsTests
         Assert.True(Form.JST_TXT.Visible And Form.JST.Visible And Form.GMT_TXT.Visible And Form.GMT.Visible And Form.USA_TXT.Visible And Form.USA.Visible)
         Assert.Equal("1", Saved("TIMOR"))
     End Sub
+
+    <Fact>
+    Sub ClocksShowTheDayAndHourInTokyoAndInUtc()
+        Form = Start()
+        Dim before = Date.UtcNow
+        Assert.True(WaitFor(Function() Form.JST.Text <> "JST_TIME"))
+        Dim after = Date.UtcNow
+        Dim dayAndHour = Function(time As Date) $"{time:dd} {time.Hour}:"
+        Assert.True({before, after}.Any(Function(utc) Form.JST.Text.StartsWith(dayAndHour(utc.AddHours(9))) AndAlso
+                                                     Form.GMT.Text.StartsWith(dayAndHour(utc))),
+                    $"JST {Form.JST.Text}, GMT {Form.GMT.Text} at {after:u}")
+    End Sub
 End Class
