@@ -230,9 +230,10 @@ Public Class Form1
             Label3.Text = "ﾎﾟｰﾄ = " & SerialPort1.IsOpen
             Exit Sub
         End If
-        Do While (SerialPort1.BytesToRead > 0)
+        ' Text left after the last whole reading is kept in BeemTXT for the next chunk.
+        Do While (SerialPort1.BytesToRead > 0 Or Len(BeemTXT) > 5)
 
-            BeemTXT = SerialPort1.ReadExisting()
+            If SerialPort1.BytesToRead > 0 Then BeemTXT = BeemTXT & SerialPort1.ReadExisting()
 
             '先頭が「A」のデータの時は、「AZ=」(Y軸が回転方向)の時のデータのみ取り込む
             If Mid(BeemTXT, 1, 1) = "A" Then
@@ -267,12 +268,11 @@ Public Class Form1
                         '基板（ロータリー）を回転し、ｸﾞﾗﾌｨｯｸを更新
                         Me.Invoke(New MethodInvoker(AddressOf Lbl_ref))
                         Me.Invoke(New MethodInvoker(AddressOf Gr_Refresh))
-                        AZ_Change(AZ_Deg)
+                        Me.Invoke(New Action(Of Object)(AddressOf AZ_Change), AZ_Deg)
                         changeTB = "0"
                     Else
-                        ' This leaves the handler, so anything read in the same chunk after an
-                        ' unchanged reading is not examined.
-                        Exit Sub
+                        ' An unchanged reading is skipped, and what follows it is examined.
+                        BeemTXT = Mid(BeemTXT, 7)
                     End If
 
                 Else
@@ -472,10 +472,11 @@ Public Class Form1
 
             Dim GO_Deg As Short
 
-            ' The offset is added to the clicked direction, and a negative result is wrapped by
-            ' 360. For example, a click at -10 with offset 0 becomes 350.
+            ' The offset is added to the clicked direction, and a result outside 0 to 359 is
+            ' wrapped by 360. For example, a click at -10 with offset 0 becomes 350.
             GO_Deg = CShort(AZ_Deg) + Val(TextBox3.Text)
             If GO_Deg < 0 Then GO_Deg = GO_Deg + 360
+            If GO_Deg >= 360 Then GO_Deg = GO_Deg - 360
 
             Label5.Text = CStr(CInt(GO_Deg))
 

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>Jobs 2 to 8, with the controller stand-in on COM3.</summary>
@@ -34,6 +35,37 @@ Public Class SerialLinkTests
         Form.SerialPort1.WriteLine("M090" & vbCrLf)
         WaitFor(Function() False, 1000)
         Assert.Equal("shown", Form.Label1.Text)
+    End Sub
+
+    <Fact>
+    Sub ReadingsThatArriveTogetherAreAllTaken()
+        Form = Start()
+        Form.SerialPort1.WriteLine("M000" & vbCrLf)
+        Assert.True(WaitFor(Function() Form.Label1.Text = "0"))
+        Form.SerialPort1.WriteLine("M030" & vbCrLf)
+        ' With the message loop held, readings 10, 20 and 30 wait on the port and are read as one chunk.
+        Thread.Sleep(500)
+        Assert.True(WaitFor(Function() Form.Label1.Text = "30"))
+    End Sub
+
+    <Fact>
+    Sub AReadingOnThePortsEventThreadIsShownOnTheWindowsThread()
+        Form = Start()
+        Form.SerialPort1.WriteLine("M000" & vbCrLf)
+        Assert.True(WaitFor(Function() Form.Label1.Text = "0"))
+        Dim changedOffThread As New List(Of Boolean)
+        AddHandler Form.Label1.TextChanged, Sub() changedOffThread.Add(Form.Label1.InvokeRequired)
+        Form.SerialPort1.WriteLine("M010" & vbCrLf)
+        Assert.True(SpinWait.SpinUntil(Function() Form.SerialPort1.BytesToRead > 0, 5000))
+        ' .NET raises DataReceived on a thread of its own, as this does; the message loop is held until
+        ' that thread has read the reading.
+        Dim handler = GetType(Form1).GetMethod("SerialPort1_DataReceived", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim eventThread As New Thread(Sub() handler.Invoke(Form, {Form.SerialPort1, Nothing}))
+        eventThread.Start()
+        SpinWait.SpinUntil(Function() Form.SerialPort1.BytesToRead = 0, 5000)
+        Assert.True(WaitFor(Function() Not eventThread.IsAlive))
+        Assert.Equal("10", Form.Label1.Text)
+        Assert.Equal({False, False}, changedOffThread)
     End Sub
 
     <Fact>
@@ -88,6 +120,7 @@ Public Class SerialLinkTests
     <InlineData(100, 0, "0", "090")>
     <InlineData(0, -100, "20", "020")>
     <InlineData(-100, 0, "0", "270")>
+    <InlineData(0, 100, "200", "020")>
     Sub AClickOnTheMapAimsTheRotator(dx As Integer, dy As Integer, offset As String, target As String)
         Form = Start("OFFSET = " & offset)
         Dim centre = Form.PictureBox1.PointToScreen(New Point(Form.PictureBox1.Width \ 2, Form.PictureBox1.Height \ 2))
