@@ -342,6 +342,8 @@ Public Class Form1
         End If
 
         objWork.DrawLine(objPen, startx, starty, Keido_x, Keido_y)
+        objPen.Dispose()
+        objWork.Dispose()
 
         Label1.Text = P_Henkan
 
@@ -384,6 +386,8 @@ Public Class Form1
         End If
 
         objWork.DrawLine(objPen, startx, starty, Keido_x, Keido_y)
+        objPen.Dispose()
+        objWork.Dispose()
 
     End Sub
 
@@ -421,6 +425,8 @@ Public Class Form1
         End If
 
         objWork.DrawLine(objPen, startx, starty, Keido_x, Keido_y)
+        objPen.Dispose()
+        objWork.Dispose()
 
     End Sub
 
@@ -508,13 +514,15 @@ Public Class Form1
         PicNo = Mid(ComboBox1.Text, 6, 1)
 
         BMP_Select(PicNo)
-        AZ_Change(P_Henkan)
+        If P_Henkan <> "" Then AZ_Change(P_Henkan)
         KanTouroku_Click()
 
     End Sub
 
     Private Sub BMP_Select(ByVal PicNo As String)
         On Error Resume Next
+        Dim BeemTXT As String
+        Dim objOldImage As Image = PictureBox1.Image
 
         '地図･画像設定
         PicNo = Trim(PicNo)
@@ -567,6 +575,8 @@ Public Class Form1
                     ComboBox1.Text = "world5.bmp"
                 End If
         End Select
+        ' The map replaced above is released, with its lock on the file.
+        If PictureBox1.Image IsNot objOldImage Then objOldImage.Dispose()
 
 
         Control0PT()
@@ -677,6 +687,7 @@ Public Class Form1
                 Button4.Text = "接続中"
                 Exit Sub
             ElseIf Not SerialPort1.IsOpen Then
+                SerialPort1.PortName = "COM" & PortNo
                 SerialPort1.Open()
                 Button4.Text = "接続中"
                 If Not SerialPort1.IsOpen Then
