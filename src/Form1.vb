@@ -433,16 +433,15 @@ Public Class Form1
     Private Sub PictureBox1_Click() Handles PictureBox1.Click
         On Error Resume Next
 
-        Dim X As Short, Y As Short  ' マウス座標
+        Dim X As Short, Y As Short  ' 中心座標
         Dim MyPoint As Short, MyPoint2 As Short
-        Dim WK_angle As String    ' マウス座標
+        Dim WK_Point As String    ' マウス座標
 
         Dim AZ_Deg As Double = 0
         Dim Atn_X As Double, Atn_Y As Double
 
         'コントロールのハンドル
-        Dim Handle As IntPtr
-        Dim rc As Integer
+        Dim hWnd As Integer
         'マウスポインタの座標
         Dim p As POINTAPI
         'フォームの左上隅の座標
@@ -450,24 +449,22 @@ Public Class Form1
 
 
 
-        Handle = PictureBox1.Handle
-        ' システム定数のハンドルを取得
-        rc = Handle.ToInt32()
+        hWnd = PictureBox1.Handle.ToInt32()
 
         GetCursorPos(p)
         '座標取得
-        If GetWindowRect(rc, WinRect) Then
+        If GetWindowRect(hWnd, WinRect) Then
 
             'ウィンドウハンドルの取得に成功
             'フォームの左上隅の座標を原点（0, 0）としたマウスポインタの座標を取得
-            WK_angle = p.Dx - WinRect.Left_Renamed & "  " & p.Dy - WinRect.Top
+            WK_Point = p.Dx - WinRect.Left & "  " & p.Dy - WinRect.Top
 
-            X = (WinRect.Right_Renamed - WinRect.Left_Renamed) / 2
+            X = (WinRect.Right - WinRect.Left) / 2
             Y = (WinRect.Bottom - WinRect.Top) / 2
 
 
-            MyPoint = Val(Mid(WK_angle, InStr(WK_angle, " ") + 1))
-            MyPoint2 = Val(Mid(WK_angle, 1, InStr(WK_angle, " ") - 1))
+            MyPoint = Val(Mid(WK_Point, InStr(WK_Point, " ") + 1))
+            MyPoint2 = Val(Mid(WK_Point, 1, InStr(WK_Point, " ") - 1))
 
             Atn_Y = X - MyPoint
             Atn_X = Y - MyPoint2
@@ -484,7 +481,7 @@ Public Class Form1
             If GO_Deg < 0 Then GO_Deg = GO_Deg + 360
             If GO_Deg >= 360 Then GO_Deg = GO_Deg - 360
 
-            Label5.Text = CStr(CInt(GO_Deg))
+            Label5.Text = CStr(GO_Deg)
 
             MAP2()
             If CDbl(TextBox3.Text) > 0 Then MAP3()

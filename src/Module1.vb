@@ -9,9 +9,9 @@ Module Module1
         ''' <summary>
         ''' Field order must match the Win32 RECT layout for marshaling.
         ''' </summary>
-        Dim Left_Renamed As Integer
+        Dim Left As Integer
         Dim Top As Integer
-        Dim Right_Renamed As Integer
+        Dim Right As Integer
         Dim Bottom As Integer
     End Structure
 
