@@ -153,7 +153,7 @@ Public Class Form1
         BMP_Select(PicNo)
 
         NumericUpDown1_ValueChanged()
-        Control0PT()
+        ControlOPT()
 
         ' From here on, every change handler that calls KanTouroku_Click rewrites the settings
         ' file.
@@ -163,7 +163,7 @@ Public Class Form1
 
     Private Sub SW_Option_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SW_Option.CheckedChanged, SW_Option.CheckedChanged
         On Error Resume Next
-        Control0PT()
+        ControlOPT()
         KanTouroku_Click()
     End Sub
 
@@ -172,7 +172,7 @@ Public Class Form1
     ''' Sizes the form and tab around PictureBox1 and shows or hides the option switch group. It
     ''' runs after every picture size or SW_Option change.
     ''' </summary>
-    Private Sub Control0PT()
+    Private Sub ControlOPT()
         On Error Resume Next
         If SW_Option.Checked Then
             GroupBox4.Visible = True
@@ -207,7 +207,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         On Error Resume Next
 
         If Not (SerialPort1.IsOpen) Then
@@ -504,7 +504,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         On Error Resume Next
 
         ' Takes the sixth character of the item, e.g. "WORLD2.bmp" gives "2".
@@ -576,7 +576,7 @@ Public Class Form1
         If PictureBox1.Image IsNot objOldImage Then objOldImage.Dispose()
 
 
-        Control0PT()
+        ControlOPT()
         KanTouroku_Click()
     End Sub
 
@@ -614,7 +614,7 @@ Public Class Form1
             PicSize = "7"
         End If
 
-        Control0PT()
+        ControlOPT()
         KanTouroku_Click()
     End Sub
 
