@@ -161,7 +161,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub SW_Option_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SW_Option.CheckedChanged, SW_Option.CheckedChanged
+    Private Sub SW_Option_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SW_Option.CheckedChanged
         On Error Resume Next
         ControlOPT()
         KanTouroku_Click()
@@ -223,7 +223,6 @@ Public Class Form1
     End Sub
 
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        Dim invokeArgs(0) As Object
         Dim AZ_Deg As Double = 0
 
         If Not (SerialPort1.IsOpen) Then
