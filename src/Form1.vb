@@ -706,9 +706,9 @@ Public Class Form1
         ' the switch number, then 1 for on or 0 for off, e.g. "Y31" turns switch 3 on.
         If SWA1.BackColor = Color.Pink Then
             SWA1.Text = "SW1"
-            SWA1.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA1.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
 
-            SWB1.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB1.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             ' With the port closed this write fails and On Error Resume Next passes over it, so
             ' the buttons still change colour.
             SerialPort1.WriteLine("Y10" & vbCrLf)
@@ -728,8 +728,8 @@ Public Class Form1
 
         If SWA2.BackColor = Color.Pink Then
             SWA2.Text = "SW2"
-            SWA2.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
-            SWB2.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA2.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
+            SWB2.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             SerialPort1.WriteLine("Y20" & vbCrLf)
         Else
             SWA2.Text = "ON"
@@ -748,8 +748,8 @@ Public Class Form1
 
         If SWA3.BackColor = Color.Pink Then
             SWA3.Text = "SW3"
-            SWA3.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
-            SWB3.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA3.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
+            SWB3.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             SerialPort1.WriteLine("Y30" & vbCrLf)
         Else
             SWA3.Text = "ON"
@@ -768,8 +768,8 @@ Public Class Form1
 
         If SWA4.BackColor = Color.Pink Then
             SWA4.Text = "SW4"
-            SWA4.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
-            SWB4.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA4.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
+            SWB4.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             SerialPort1.WriteLine("Y40" & vbCrLf)
         Else
             SWA4.Text = "ON"
@@ -788,8 +788,8 @@ Public Class Form1
 
         If SWA5.BackColor = Color.Pink Then
             SWA5.Text = "SW5"
-            SWA5.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
-            SWB5.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA5.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
+            SWB5.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             SerialPort1.WriteLine("Y50" & vbCrLf)
         Else
             SWA5.Text = "ON"
@@ -808,8 +808,8 @@ Public Class Form1
 
         If SWA6.BackColor = Color.Pink Then
             SWA6.Text = "SW6"
-            SWA6.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
-            SWB6.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA6.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
+            SWB6.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             SerialPort1.WriteLine("Y60" & vbCrLf)
         Else
             SWA6.Text = "ON"
@@ -827,8 +827,8 @@ Public Class Form1
 
         If SWA7.BackColor = Color.Pink Then
             SWA7.Text = "SW7"
-            SWA7.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
-            SWB7.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA7.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
+            SWB7.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             SerialPort1.WriteLine("Y70" & vbCrLf)
         Else
             SWA7.Text = "ON"
@@ -846,8 +846,8 @@ Public Class Form1
 
         If SWA8.BackColor = Color.Pink Then
             SWA8.Text = "SW8"
-            SWA8.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
-            SWB8.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWA8.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
+            SWB8.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
             SerialPort1.WriteLine("Y80" & vbCrLf)
         Else
             SWA8.Text = "ON"
@@ -870,7 +870,7 @@ Public Class Form1
         If SWA1.Text = "ON" Then
             SWB1.BackColor = Color.Pink
         Else
-            SWB1.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB1.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
@@ -882,7 +882,7 @@ Public Class Form1
         If SWA2.Text = "ON" Then
             SWB2.BackColor = Color.Pink
         Else
-            SWB2.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB2.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
@@ -894,7 +894,7 @@ Public Class Form1
         If SWA3.Text = "ON" Then
             SWB3.BackColor = Color.Pink
         Else
-            SWB3.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB3.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
@@ -906,7 +906,7 @@ Public Class Form1
         If SWA4.Text = "ON" Then
             SWB4.BackColor = Color.Pink
         Else
-            SWB4.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB4.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
@@ -918,7 +918,7 @@ Public Class Form1
         If SWA5.Text = "ON" Then
             SWB5.BackColor = Color.Pink
         Else
-            SWB5.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB5.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
@@ -930,7 +930,7 @@ Public Class Form1
         If SWA6.Text = "ON" Then
             SWB6.BackColor = Color.Pink
         Else
-            SWB6.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB6.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
@@ -942,7 +942,7 @@ Public Class Form1
         If SWA7.Text = "ON" Then
             SWB7.BackColor = Color.Pink
         Else
-            SWB7.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB7.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
@@ -954,7 +954,7 @@ Public Class Form1
         If SWA8.Text = "ON" Then
             SWB8.BackColor = Color.Pink
         Else
-            SWB8.BackColor = ColorTranslator.FromOle((RGB(224, 224, 224)))
+            SWB8.BackColor = ColorTranslator.FromOle(RGB(224, 224, 224))
         End If
     End Sub
 
